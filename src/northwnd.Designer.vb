@@ -7,6 +7,16 @@ Imports System.Data.Objects
 Imports System.Data.Objects.DataClasses
 Imports System.Runtime.Serialization
 Imports System.Xml.Serialization
+<Assembly: EdmSchemaAttribute()>
+<Assembly: EdmRelationshipAttribute("northwndModel", "FK_Products_Categories", "Categories", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.ZeroOrOne, GetType(Category), "Products", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Product), True)>
+<Assembly: EdmRelationshipAttribute("northwndModel", "FK_Products_Suppliers", "Suppliers", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.ZeroOrOne, GetType(Supplier), "Products", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Product), True)>
+<Assembly: EdmRelationshipAttribute("northwndModel", "FK_Order_Details_Orders", "Orders", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.One, GetType(Order), "Order_Details", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Order_Detail), True)>
+<Assembly: EdmRelationshipAttribute("northwndModel", "FK_Order_Details_Products", "Products", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.One, GetType(Product), "Order_Details", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Order_Detail), True)>
+<Assembly: EdmRelationshipAttribute("northwndModel", "FK_Orders_Employees", "Employees", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.ZeroOrOne, GetType(Employee), "Orders", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Order), True)>
+<Assembly: EdmRelationshipAttribute("northwndModel", "FK_Orders_Shippers", "Shippers", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.ZeroOrOne, GetType(Shipper), "Orders", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Order), True)>
+<Assembly: EdmRelationshipAttribute("northwndModel", "FK_Employees_Employees", "Employees", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.ZeroOrOne, GetType(Employee), "Employees1", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Employee), True)>
+<Assembly: EdmRelationshipAttribute("northwndModel", "CustomerCustomerDemo", "Customers", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Customer), "CustomerDemographics", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(CustomerDemographic), False)>
+<Assembly: EdmRelationshipAttribute("northwndModel", "EmployeeTerritories", "Employees", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Employee), "Territories", Global.System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(Territory), False)>
 Public Class northwindEntities
     Inherits ObjectContext
 

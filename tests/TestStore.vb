@@ -1,0 +1,39 @@
+Imports System.Data.EntityClient
+Imports System.IO
+Imports NET4Ajax
+Imports Stubs
+
+''' <summary>
+''' Gives each test a database of its own, made from src/northwnd.sql and opened through the
+''' metadata and provider of the named connection in src/App.config.
+''' </summary>
+Public Module TestStore
+
+    ' Read before the first context opens: in an application domain other than a program's first,
+    ' the first ObjectContext on Mono hands the configuration over to System.Web, which no longer
+    ' sees the domain's configuration file.
+    Private ReadOnly NamedConnection As String = Configuration.ConfigurationManager.ConnectionStrings("northwindEntities")?.ConnectionString
+
+    ''' <summary>Runs the store schema script on the database that the context opens.</summary>
+    Public Sub CreateSchema(context As northwindEntities)
+        Dim store = DirectCast(context.Connection, EntityConnection).StoreConnection
+        store.Open()
+        Using command = store.CreateCommand()
+            command.CommandText = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "northwnd.sql"))
+            command.ExecuteNonQuery()
+        End Using
+        store.Close()
+    End Sub
+
+    ''' <summary>A connection string for a new database file holding the empty schema.</summary>
+    Public Function CreateDatabase() As String
+        EntitySchemaFiles.Install()
+        Dim builder As New EntityConnectionStringBuilder(NamedConnection)
+        builder.ProviderConnectionString = "data source=" & Path.Combine(Path.GetTempPath(), "northwind-" & Guid.NewGuid().ToString("N") & ".db")
+        Using context As New northwindEntities(builder.ConnectionString)
+            CreateSchema(context)
+        End Using
+        Return builder.ConnectionString
+    End Function
+
+End Module
