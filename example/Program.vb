@@ -1,7 +1,3 @@
-Imports System.Data.EntityClient
-Imports System.IO
-Imports NET4Ajax
-
 ''' <summary>
 ''' Adds a Category and its Products when given their names, then lists every Category with its
 ''' Products and the keys that the store gave them. The database is northwind.db beside the

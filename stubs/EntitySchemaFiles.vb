@@ -3,7 +3,6 @@
 ' loads. Mono raises AppDomain.ResourceResolve for a resource that an assembly lacks; this
 ' handler hands on the copies of those same resources that EntityFramework.dll of the package
 ' EntityFramework 6.4.4 embeds. Call Install once, before the first context opens.
-Imports System.Reflection
 
 Public Module EntitySchemaFiles
 

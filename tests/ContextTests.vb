@@ -1,9 +1,3 @@
-Imports System.Data.EntityClient
-Imports System.IO
-Imports NET4Ajax
-Imports Stubs
-Imports Xunit
-
 Public Class ContextTests
 
     ''' <summary>

@@ -1,6 +1,3 @@
-Imports NET4Ajax
-Imports Xunit
-
 ''' <summary>The nine associations, saved and then followed from a new context.</summary>
 Public Class RelationshipTests
 

@@ -1,7 +1,3 @@
-Imports System.Data
-Imports NET4Ajax
-Imports Xunit
-
 ''' <summary>The rules of the setters: required members, key members and change reports.</summary>
 Public Class RequiredValueTests
 

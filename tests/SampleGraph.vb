@@ -1,5 +1,3 @@
-Imports NET4Ajax
-
 ''' <summary>
 ''' One row for each entity set, made through the factories and AddTo methods, with every
 ''' association set in memory: a Category and a Supplier with two Products, an Employee with a

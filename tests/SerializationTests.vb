@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Runtime.Serialization
-Imports NET4Ajax
-Imports Xunit
-
 Public Class SerializationTests
 
     <Fact>

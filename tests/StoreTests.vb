@@ -1,7 +1,3 @@
-Imports System.Data
-Imports NET4Ajax
-Imports Xunit
-
 ''' <summary>Adding, querying, changing and deleting rows of the twelve entity sets.</summary>
 Public Class StoreTests
 

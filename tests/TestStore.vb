@@ -1,8 +1,3 @@
-Imports System.Data.EntityClient
-Imports System.IO
-Imports NET4Ajax
-Imports Stubs
-
 ''' <summary>
 ''' Gives each test a database of its own, made from src/northwnd.sql and opened through the
 ''' metadata and provider of the named connection in src/App.config.
