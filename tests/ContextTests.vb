@@ -27,13 +27,12 @@ Public Class ContextTests
         Assert.Equal(1, program.GetData("stored"))
         AppDomain.Unload(program)
 
-        Dim builder As New EntityConnectionStringBuilder(TestStore.CreateDatabase())
-        builder.ProviderConnectionString = "data source=" & Path.Combine(folder, "northwind.db")
-        Using context As New northwindEntities(builder.ConnectionString)
+        Dim connectionString = TestStore.ConnectionTo(Path.Combine(folder, "northwind.db"))
+        Using context As New northwindEntities(connectionString)
             Assert.True(context.ContextOptions.LazyLoadingEnabled)
             Assert.Equal("Western", context.Regions.Single().RegionDescription)
         End Using
-        Using connection As New EntityConnection(builder.ConnectionString), context As New northwindEntities(connection)
+        Using connection As New EntityConnection(connectionString), context As New northwindEntities(connection)
             Assert.True(context.ContextOptions.LazyLoadingEnabled)
             Assert.Equal("Western", context.Regions.Single().RegionDescription)
         End Using

@@ -20,15 +20,21 @@ Public Module TestStore
         store.Close()
     End Sub
 
-    ''' <summary>A connection string for a new database file holding the empty schema.</summary>
-    Public Function CreateDatabase() As String
+    ''' <summary>The named connection's string, pointed at the given database file.</summary>
+    Public Function ConnectionTo(file As String) As String
         EntitySchemaFiles.Install()
         Dim builder As New EntityConnectionStringBuilder(NamedConnection)
-        builder.ProviderConnectionString = "data source=" & Path.Combine(Path.GetTempPath(), "northwind-" & Guid.NewGuid().ToString("N") & ".db")
-        Using context As New northwindEntities(builder.ConnectionString)
+        builder.ProviderConnectionString = "data source=" & file
+        Return builder.ConnectionString
+    End Function
+
+    ''' <summary>A connection string for a new database file holding the empty schema.</summary>
+    Public Function CreateDatabase() As String
+        Dim connectionString = ConnectionTo(Path.Combine(Path.GetTempPath(), "northwind-" & Guid.NewGuid().ToString("N") & ".db"))
+        Using context As New northwindEntities(connectionString)
             CreateSchema(context)
         End Using
-        Return builder.ConnectionString
+        Return connectionString
     End Function
 
 End Module
