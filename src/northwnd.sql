@@ -1,5 +1,5 @@
--- Store schema of northwndModel for SQLite. An INTEGER PRIMARY KEY column is the row id,
--- so the store generates those keys.
+-- Store schema of northwndModel for SQLite. Generated keys are declared int so the provider
+-- reads them as Int32; the AFTER INSERT triggers at the end fill them from the row id.
 CREATE TABLE Categories (
   CategoryID int PRIMARY KEY,
   CategoryName nvarchar NOT NULL,
