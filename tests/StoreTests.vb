@@ -85,6 +85,11 @@ Public Class StoreTests
             Assert.Empty(context.Regions)
             Assert.Equal(12S, context.Order_Details.Single().Quantity)
         End Using
+        Using context As New northwindEntities(connectionString)
+            ' The store refuses to delete a row that other rows still reference.
+            context.DeleteObject(context.Categories.Single())
+            Assert.Throws(Of UpdateException)(Function() context.SaveChanges())
+        End Using
     End Sub
 
 End Class

@@ -24,7 +24,7 @@ Public Module TestStore
     Public Function ConnectionTo(file As String) As String
         EntitySchemaFiles.Install()
         Dim builder As New EntityConnectionStringBuilder(NamedConnection)
-        builder.ProviderConnectionString = "data source=" & file
+        builder.ProviderConnectionString = builder.ProviderConnectionString.Replace("|DataDirectory|northwind.db", file)
         Return builder.ConnectionString
     End Function
 
